@@ -105,9 +105,9 @@ Public Class Details
 
             'se non newword, allora update
             If Not NewWord Then
-                ' Setting Position to itself ends the current edit, so the DataRow holds the
-                ' textbox values before da.Update sends them.
-                bmb.Position() = bmb.Position()        'conferma modifiche 
+                ' Ending the current edit puts the textbox values in the DataRow before
+                ' da.Update sends them.
+                bmb.EndCurrentEdit()        'conferma modifiche 
                 'establish the SqlCommand and DataAdapter and fill the table
                 'the command and adapter must point to the RIGHT command, wich points to the corrected connection
                 Dim cb As New SQLiteCommandBuilder(da)

@@ -1,0 +1,5 @@
+CREATE TABLE Dictionary (
+    ID INTEGER PRIMARY KEY,
+    Word TEXT,
+    Translation TEXT
+);
