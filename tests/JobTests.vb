@@ -54,6 +54,13 @@ Public Class JobTests
         Main.cmdVisDettaglio.PerformClick()
     End Sub
 
+    Private Sub AddWord(ByVal Word As String, ByVal Translation As String)
+        Main.cmdNuova.PerformClick()
+        Details.TextBox1.Text = Word
+        Details.TextBox2.Text = Translation
+        Details.cmdSalva.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub OpenListsAllWordsByWordWithIdHidden()
         Assert.Equal({"amore", "casa", "l'amore"}, Column("Word"))
@@ -71,10 +78,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub NewWordIsStoredShownAndListed()
-        Main.cmdNuova.PerformClick()
-        Details.TextBox1.Text = "cane"
-        Details.TextBox2.Text = "dog"
-        Details.cmdSalva.PerformClick()
+        AddWord("cane", "dog")
         Assert.Equal("dog", Stored("cane"))
         Assert.Equal("cane", Details.DataSet1.Tables("Dictionary").Rows(0)("Word"))
         Assert.Contains("cane", Column("Word"))
@@ -82,10 +86,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub NewWordAlreadyStoredShowsTheNewRowAndSecondSaveUpdatesIt()
-        Main.cmdNuova.PerformClick()
-        Details.TextBox1.Text = "casa"
-        Details.TextBox2.Text = "home"
-        Details.cmdSalva.PerformClick()
+        AddWord("casa", "home")
         Assert.Equal("home", Details.DataSet1.Tables("Dictionary").Rows(0)("Translation"))
         Details.TextBox2.Text = "flat"
         Details.ValidateChildren()
