@@ -49,9 +49,20 @@ Public Class JobTests
         End Using
     End Function
 
-    Private Sub ShowDetails(ByVal Word As String)
+    Private Sub SelectWord(ByVal Word As String)
         Main.DataGrid.CurrentCell = Main.DataGrid.Rows(Array.IndexOf(Column("Word"), Word)).Cells("Word")
+    End Sub
+
+    Private Sub ShowDetails(ByVal Word As String)
+        SelectWord(Word)
         Main.cmdVisDettaglio.PerformClick()
+    End Sub
+
+    ' Types a translation and leaves the box, as a click on another button does, so that the
+    ' binding takes the new text.
+    Private Sub TypeTranslation(ByVal Translation As String)
+        Details.TextBox2.Text = Translation
+        Details.ValidateChildren()
     End Sub
 
     Private Sub AddWord(ByVal Word As String, ByVal Translation As String)
@@ -88,8 +99,7 @@ Public Class JobTests
     Public Sub NewWordAlreadyStoredShowsTheNewRowAndSecondSaveUpdatesIt()
         AddWord("casa", "home")
         Assert.Equal("home", Details.DataSet1.Tables("Dictionary").Rows(0)("Translation"))
-        Details.TextBox2.Text = "flat"
-        Details.ValidateChildren()
+        TypeTranslation("flat")
         Details.cmdSalva.PerformClick()
         Assert.Equal("house|flat", Stored("casa"))
     End Sub
@@ -104,8 +114,7 @@ Public Class JobTests
     <Fact>
     Public Sub EditedTranslationIsStoredAndListed()
         ShowDetails("casa")
-        Details.TextBox2.Text = "home"
-        Details.ValidateChildren()
+        TypeTranslation("home")
         Details.cmdSalva.PerformClick()
         Assert.Equal("home", Stored("casa"))
         Assert.Contains("home", Column("Translation"))
@@ -114,8 +123,7 @@ Public Class JobTests
     <Fact>
     Public Sub ResetShowsStoredRowAgain()
         ShowDetails("casa")
-        Details.TextBox2.Text = "home"
-        Details.ValidateChildren()
+        TypeTranslation("home")
         Details.VisualizzaDettaglio(Main.DataGrid.CurrentRow.Cells("ID").Value.ToString(), True)
         Assert.Equal("house", Details.TextBox2.Text)
         Assert.Equal("house", Stored("casa"))
@@ -123,7 +131,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub DeleteRemovesSelectedWordAndReloads()
-        Main.DataGrid.CurrentCell = Main.DataGrid.Rows(1).Cells("Word")
+        SelectWord("casa")
         Main.EliminaVoce()
         Assert.IsType(Of DBNull)(Stored("casa"))
         Assert.Equal({"amore", "l'amore"}, Column("Word"))
