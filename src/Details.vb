@@ -10,8 +10,8 @@ Public Class Details
     Public NewWord As Boolean ' indica se salva nuova riga
 
     ''' <summary>
-    ''' Asks only when Save is set. Yes discards the changes, No saves them, and Cancel keeps the
-    ''' form open.
+    ''' Asks only when Save is set. Yes discards the changes, No saves them, and Cancel, or a save
+    ''' that fails, keeps the form open.
     ''' </summary>
     Private Sub Promozioni_dett_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         'esegue uno check se il form è chiuso senza aver salvato
@@ -28,9 +28,9 @@ Public Class Details
                 ' discard the changes and continue
                 e.Cancel = False
             ElseIf result = Windows.Forms.DialogResult.No Then
-                ' save changes and close the form
+                ' save changes and close the form, or stay open if the save failed and left Save set
                 SaveWord()
-                e.Cancel = False
+                e.Cancel = Save
             ElseIf result = Windows.Forms.DialogResult.Cancel Then
                 ' don't close the form and stay where we are
                 e.Cancel = True
@@ -252,8 +252,9 @@ Public Class Details
                     Save = False
                     Me.Close()
                 Else
-                    ' Reloads the stored row and drops the edits.
+                    ' Reloads the stored row and drops the edits, which leaves nothing to save.
                     VisualizzaDettaglio(currID, True)
+                    Save = False
                 End If
             End If
         Catch ex As Exception

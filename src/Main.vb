@@ -109,6 +109,8 @@ Public Class Main
 
     Public Sub VisualizzaDettaglio()
         Dim ID As String
+        ' With no dictionary open or no word found there is no row to show.
+        If DataGrid.CurrentCell Is Nothing Then Exit Sub
         ID = DataGrid.Item("ID", DataGrid.CurrentCell.RowIndex).Value
 
         Details.Show()

@@ -46,9 +46,9 @@ Public Class clsDati
             Cmd.ExecuteNonQuery()
             Return
         Catch ex As Exception
-            ' The error is only shown, never raised, so the caller cannot tell the statement
-            ' failed.
+            ' The error is shown, then raised again so the caller can tell the statement failed.
             MessageBox.Show(ex.ToString, "Errore di accesso ai dati")
+            Throw
         Finally
             Cn.Close()
         End Try

@@ -65,6 +65,21 @@ Public Class JobTests
         Details.ValidateChildren()
     End Sub
 
+    ' Answers the message boxes that come up next, in order, with the button of each text.
+    Private Sub Answer(ByVal ParamArray Buttons() As String)
+        Dim Pending As New Queue(Of String)(Buttons)
+        Dim Clicker As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler Clicker.Tick,
+            Sub()
+                Dim Box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) Not TypeOf f Is DictEditor.Main AndAlso Not TypeOf f Is DictEditor.Details)
+                Dim Choice As Button = Box?.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = Pending.Peek())
+                If Choice Is Nothing Then Return
+                Pending.Dequeue()
+                Clicker.Enabled = Pending.Count > 0
+                Choice.PerformClick()
+            End Sub
+    End Sub
+
     Private Sub AddWord(ByVal Word As String, ByVal Translation As String)
         Main.cmdNuova.PerformClick()
         Details.TextBox1.Text = Word
@@ -106,6 +121,10 @@ Public Class JobTests
 
     <Fact>
     Public Sub DetailsShowsSelectedWord()
+        Main.SearchDB("none")
+        Main.cmdVisDettaglio.PerformClick()
+        Assert.False(Details.Visible)
+        Main.SearchDB()
         ShowDetails("casa")
         Assert.Equal("casa", Details.TextBox1.Text)
         Assert.Equal("house", Details.TextBox2.Text)
@@ -115,6 +134,13 @@ Public Class JobTests
     Public Sub EditedTranslationIsStoredAndListed()
         ShowDetails("casa")
         TypeTranslation("home")
+        ' Choosing to save on close with no word keeps the form and its edits.
+        Details.TextBox1.Text = ""
+        Answer("No", "OK")
+        Details.Close()
+        Assert.Equal("home", Details.TextBox2.Text)
+        Details.TextBox1.Text = "casa"
+        Details.ValidateChildren()
         Details.cmdSalva.PerformClick()
         Assert.Equal("home", Stored("casa"))
         Assert.Contains("home", Column("Translation"))
