@@ -13,7 +13,7 @@ Public Class Details
     ''' Asks only when Save is set. Yes discards the changes, No saves them, and Cancel, or a save
     ''' that fails, keeps the form open.
     ''' </summary>
-    Private Sub Promozioni_dett_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub Details_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         'esegue uno check se il form è chiuso senza aver salvato
         If Save Then
             ' declare local variables

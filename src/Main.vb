@@ -20,7 +20,7 @@ Public Class Main
         NewWord()
     End Sub
 
-    Private Sub EliminaPromoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelWordToolStripMenuItem.Click
+    Private Sub DelWordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelWordToolStripMenuItem.Click
         MsgElimina()
     End Sub
 
