@@ -20,7 +20,6 @@ Public Class clsDati
             Cn = New SQLiteConnection(ConnString)
             Cn.Open()
 
-            Dim Ds As New DataSet
             Dim Adp As New SQLiteDataAdapter(StringaSQL, Cn)
             Return Adp
         Catch ex As Exception
