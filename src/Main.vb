@@ -42,8 +42,7 @@ Public Class Main
     End Sub
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
-        ' 13 is the Enter key.
-        If Asc(e.KeyChar) = 13 Then
+        If e.KeyChar = ControlChars.Cr Then
             SearchDB(TextBox1.Text)
         End If
     End Sub
