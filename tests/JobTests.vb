@@ -150,7 +150,8 @@ Public Class JobTests
     Public Sub ResetShowsStoredRowAgain()
         ShowDetails("casa")
         TypeTranslation("home")
-        Details.VisualizzaDettaglio(Main.DataGrid.CurrentRow.Cells("ID").Value.ToString(), True)
+        Answer("Yes")
+        Details.cmdAnnulla.PerformClick()
         Assert.Equal("house", Details.TextBox2.Text)
         Assert.Equal("house", Stored("casa"))
     End Sub
